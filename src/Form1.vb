@@ -85,8 +85,8 @@ Public Class Form1
     Private Sub DisplayCountryData()
         Dim countryInfo As String = countries(ListBoxCountries.SelectedIndex)
         Dim countryName As String = countryInfo.Split(delimiter)(0)
-        ' Spaces become underscores, so "New Zealand" loads flags\New_Zealand.png relative to the
-        ' working directory.
+        ' Spaces become underscores, so "New Zealand" loads New_Zealand.png from the flags folder
+        ' relative to the working directory.
         Dim countryPicture As String = countryName.Replace(CType(" ", Char), CType("_", Char)) + ".png"
 
 
@@ -99,7 +99,7 @@ Public Class Form1
         percentageOfWorldPopulation = countryPopulation / CalculateTotalWorldPopulation()
 
         LabelCountryName.Text = countryName
-        PictureBoxFlag.Image = System.Drawing.Image.FromFile("flags\" + countryPicture)
+        PictureBoxFlag.Image = System.Drawing.Image.FromFile(System.IO.Path.Combine("flags", countryPicture))
 
         DisplayPopulationData()
 
