@@ -30,9 +30,9 @@ Public Class Form1
 
     Private Sub ButtonUpdatePopulation_Click(sender As Object, e As EventArgs) Handles ButtonUpdatePopulation.Click
         ' IsNumeric accepts thousands separators, so commas are removed before converting. For
-        ' example, "1,234,567" becomes 1234567. Decimals are rejected, and values above
-        ' Int32.MaxValue make Convert.ToInt32 throw.
-        If IsNumeric(TextBoxPopulation.Text) And Not TextBoxPopulation.Text.Contains(".") Then
+        ' example, "1,234,567" becomes 1234567. Decimals are rejected, and so are values that
+        ' Convert.ToInt32 can't take, such as ones above Int32.MaxValue or "1e5".
+        If IsNumeric(TextBoxPopulation.Text) And Not TextBoxPopulation.Text.Contains(".") AndAlso Integer.TryParse(TextBoxPopulation.Text.Replace(",", ""), Nothing) Then
             Dim populationWithoutComma As String = (TextBoxPopulation.Text).Replace(",", "")
             countryPopulation = Convert.ToInt32(populationWithoutComma)
             Dim updateArray As String = ListBoxCountries.SelectedItem.ToString() + "," + countryPopulation.ToString() + "," + countryAreaInMiles.ToString()

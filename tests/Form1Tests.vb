@@ -109,11 +109,11 @@ Public Class Form1Tests
     Public Sub InvalidPopulationIsRefusedAndTheFileStays()
         Find(Of ListBox)("ListBoxCountries").SelectedIndex = 0
 
-        For Each entry In {"12.5", "many"}
+        For Each entry In {"12.5", "many", "3,000,000,000", "1e5"}
             UpdatePopulation(entry)
         Next
 
-        Assert.Equal({"Invalid Data", "Invalid Data"}, boxCaptions)
+        Assert.Equal({"Invalid Data", "Invalid Data", "Invalid Data", "Invalid Data"}, boxCaptions)
         Assert.Equal(data, System.IO.File.ReadAllText("countries.txt"))
     End Sub
 End Class
