@@ -33,7 +33,7 @@ Public Class Form1
         ' example, "1,234,567" becomes 1234567. Decimals are rejected, and so are values that
         ' Convert.ToInt32 can't take, such as ones above Int32.MaxValue or "1e5".
         If IsNumeric(TextBoxPopulation.Text) And Not TextBoxPopulation.Text.Contains(".") AndAlso Integer.TryParse(TextBoxPopulation.Text.Replace(",", ""), Nothing) Then
-            Dim populationWithoutComma As String = (TextBoxPopulation.Text).Replace(",", "")
+            Dim populationWithoutComma As String = TextBoxPopulation.Text.Replace(",", "")
             countryPopulation = Convert.ToInt32(populationWithoutComma)
             Dim updateArray As String = ListBoxCountries.SelectedItem.ToString() + "," + countryPopulation.ToString() + "," + countryAreaInMiles.ToString()
             ' This relies on the list box items being in the same order as the countries array,
@@ -87,7 +87,7 @@ Public Class Form1
         Dim countryName As String = countryInfo.Split(delimiter)(0)
         ' Spaces become underscores, so "New Zealand" loads New_Zealand.png from the flags folder
         ' relative to the working directory.
-        Dim countryPicture As String = countryName.Replace(CType(" ", Char), CType("_", Char)) + ".png"
+        Dim countryPicture As String = countryName.Replace(" "c, "_"c) + ".png"
 
 
         ' Each line is name,population,area in square miles, so a name cannot contain a comma.
