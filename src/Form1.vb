@@ -137,7 +137,7 @@ Public Class Form1
         Return totalWorldPopulation
     End Function
 
-    Private Function CalculateAreaInKM(ByVal countryAreaInMiles As Double) As String
+    Private Function CalculateAreaInKM(ByVal countryAreaInMiles As Double) As Double
         Return (countryAreaInMiles * conversionRate)
     End Function
 
