@@ -35,7 +35,7 @@ Public Class Form1
         If IsNumeric(TextBoxPopulation.Text) And Not TextBoxPopulation.Text.Contains(".") AndAlso Integer.TryParse(TextBoxPopulation.Text.Replace(",", ""), Nothing) Then
             Dim populationWithoutComma As String = TextBoxPopulation.Text.Replace(",", "")
             countryPopulation = Convert.ToInt32(populationWithoutComma)
-            Dim updateArray As String = ListBoxCountries.SelectedItem.ToString() + "," + countryPopulation.ToString() + "," + countryAreaInMiles.ToString()
+            Dim updateArray As String = ListBoxCountries.SelectedItem.ToString() + delimiter + countryPopulation.ToString() + delimiter + countryAreaInMiles.ToString()
             ' This relies on the list box items being in the same order as the countries array,
             ' which LoadCountriesListBox keeps.
             countries(ListBoxCountries.SelectedIndex) = updateArray
@@ -63,7 +63,7 @@ Public Class Form1
 
     Private Sub LoadCountriesListBox()
         For i = 0 To (countries.Length - 1)
-            ListBoxCountries.Items.Add(countries(i).Split(","c)(0))
+            ListBoxCountries.Items.Add(countries(i).Split(delimiter)(0))
         Next
     End Sub
 
