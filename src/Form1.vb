@@ -35,10 +35,10 @@ Public Class Form1
         If IsNumeric(TextBoxPopulation.Text) And Not TextBoxPopulation.Text.Contains(".") AndAlso Integer.TryParse(TextBoxPopulation.Text.Replace(",", ""), Nothing) Then
             Dim populationWithoutComma As String = TextBoxPopulation.Text.Replace(",", "")
             countryPopulation = Convert.ToInt32(populationWithoutComma)
-            Dim updateArray As String = ListBoxCountries.SelectedItem.ToString() + delimiter + countryPopulation.ToString() + delimiter + countryAreaInMiles.ToString()
+            Dim updatedCountryInfo As String = ListBoxCountries.SelectedItem.ToString() + delimiter + countryPopulation.ToString() + delimiter + countryAreaInMiles.ToString()
             ' This relies on the list box items being in the same order as the countries array,
             ' which LoadCountriesListBox keeps.
-            countries(ListBoxCountries.SelectedIndex) = updateArray
+            countries(ListBoxCountries.SelectedIndex) = updatedCountryInfo
             SaveCountriesToFile()
             DisplayCountryData()
         Else
